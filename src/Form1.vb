@@ -124,6 +124,19 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.AxWebBrowser1.GoBack()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.AxWebBrowser1.GoForward()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Me.AxWebBrowser1.Refresh()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Me.AxWebBrowser1.Stop()
     End Sub
 
     Private Sub btnUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpd.Click
@@ -169,9 +182,9 @@ Public Class Form1
             If ex.Status = System.Net.WebExceptionStatus.ProtocolError Then
                 Dim res As System.Net.HttpWebResponse = CType(ex.Response, System.Net.HttpWebResponse)
                 System.Console.WriteLine(res.ResponseUri)
-                System.Console.WriteLine("{0}:{1}", res.StatusCode, Format(Now(), "HHMMss") & "ERROR XXXXXXX:" & res.StatusDescription)
+                System.Console.WriteLine("{0}:{1}", res.StatusCode, Format(Now(), "HHmmss") & "ERROR XXXXXXX:" & res.StatusDescription)
             Else
-                System.Console.WriteLine(Format(Now(), "HHMMss") & "ErrTaro" & ex.Message)
+                System.Console.WriteLine(Format(Now(), "HHmmss") & "ErrTaro" & ex.Message)
             End If
         End Try
     End Function
