@@ -142,7 +142,7 @@ Public Class Form1
     Private Sub btnUpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpd.Click
         Call WriteFile()
 
-        Dim strURL As String = "C:\updata.html"
+        Dim strURL As String = IO.Path.Combine(IO.Path.GetTempPath(), "updata.html")
 
         Me.AxWebBrowser2.Navigate2(strURL)
     End Sub
@@ -155,19 +155,18 @@ Public Class Form1
         req = CType(System.Net.WebRequest.Create(sndUrl), System.Net.HttpWebRequest)
         res = Nothing
         req.ContentType = "application/x-www-form-urlencoded"
-
-        If postFlg = True Then
-            req.Method = "POST"
-            postDataBytes = System.Text.Encoding.ASCII.GetBytes(postData)
-            req.ContentLength = postDataBytes.Length
-            reqStream = req.GetRequestStream()
-            reqStream.Write(postDataBytes, 0, postDataBytes.Length)
-            reqStream.Close()
-        End If
-
         req.CookieContainer = cc
 
         Try
+            If postFlg = True Then
+                req.Method = "POST"
+                postDataBytes = System.Text.Encoding.ASCII.GetBytes(postData)
+                req.ContentLength = postDataBytes.Length
+                reqStream = req.GetRequestStream()
+                reqStream.Write(postDataBytes, 0, postDataBytes.Length)
+                reqStream.Close()
+            End If
+
             res = CType(req.GetResponse(), System.Net.HttpWebResponse)
             'HTTPヘッダが入ってる
             st = res.GetResponseStream
@@ -183,9 +182,12 @@ Public Class Form1
                 Dim res As System.Net.HttpWebResponse = CType(ex.Response, System.Net.HttpWebResponse)
                 System.Console.WriteLine(res.ResponseUri)
                 System.Console.WriteLine("{0}:{1}", res.StatusCode, Format(Now(), "HHmmss") & "ERROR XXXXXXX:" & res.StatusDescription)
+                res.Close()
             Else
                 System.Console.WriteLine(Format(Now(), "HHmmss") & "ErrTaro" & ex.Message)
             End If
+            MsgBox(ex.Message)
+            getData = ""
         End Try
     End Function
 
@@ -194,7 +196,7 @@ Public Class Form1
         Dim fso As New Scripting.FileSystemObject
         'ファイルを開く
         Dim stream As Scripting.TextStream = _
-        fso.CreateTextFile("C:\updata.html", True, False)
+        fso.CreateTextFile(IO.Path.Combine(IO.Path.GetTempPath(), "updata.html"), True, False)
 
         stream.WriteLine("<HTML>")
         stream.WriteLine("<HEAD>")

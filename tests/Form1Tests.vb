@@ -91,10 +91,11 @@ Public Class Form1Tests
         f.TextBox1.Location = New Point(77, 88)
         f.TextBox1.Text = "ここ ""大事"""
         f.btnUpd.PerformClick()
-        Assert.Equal("C:\updata.html", f.AxWebBrowser2.LocationURL)
+        '登録ページはパスワードを持つので、ドライブの直下でなく利用者の一時フォルダに書く
+        Assert.Equal(IO.Path.Combine(IO.Path.GetTempPath(), "updata.html"), f.AxWebBrowser2.LocationURL)
 
         Dim page As New Specialized.NameValueCollection()
-        For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText("C:\updata.html"), "name=""(\w+)"" value=""([^""]*)""")
+        For Each m As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText(f.AxWebBrowser2.LocationURL), "name=""(\w+)"" value=""([^""]*)""")
             page(m.Groups(1).Value) = Net.WebUtility.HtmlDecode(m.Groups(2).Value)
         Next
         Assert.Equal("p&ss", page("userPass"))
