@@ -176,8 +176,7 @@ Public Class Form1
             st.Close()
             res.Close()
             req.Abort()
-        Catch e As System.Net.WebException
-            Dim ex As System.Net.WebException = CType(e, System.Net.WebException)
+        Catch ex As System.Net.WebException
             If ex.Status = System.Net.WebExceptionStatus.ProtocolError Then
                 Dim res As System.Net.HttpWebResponse = CType(ex.Response, System.Net.HttpWebResponse)
                 System.Console.WriteLine(res.ResponseUri)
