@@ -170,7 +170,7 @@ Public Class Form1
             res = CType(req.GetResponse(), System.Net.HttpWebResponse)
             'HTTPヘッダが入ってる
             st = res.GetResponseStream
-            Dim sr As Object = New IO.StreamReader(st, enc)
+            Dim sr As New IO.StreamReader(st, enc)
             getData = sr.ReadToEnd
             'ここに返り値が入ってる
             st.Close()
