@@ -236,20 +236,20 @@ Public Class Form1
         stream.Close()
     End Sub
 
-    Private Function regexp(ByVal text1 As String, ByVal text2 As String, ByRef text3 As String, ByVal regIdx As String)
+    Private Function regexp(ByVal strPattern As String, ByVal strTarget As String, ByRef matchTextValue As String, ByVal regIdx As String)
         Dim reg As System.Text.RegularExpressions.Regex
         Dim mat As System.Text.RegularExpressions.Match
         Dim Bracket1(20) As String
 
         On Error GoTo Error_Handler
-        reg = New System.Text.RegularExpressions.Regex(text1)
-        mat = reg.Match(text2)
+        reg = New System.Text.RegularExpressions.Regex(strPattern)
+        mat = reg.Match(strTarget)
         If mat.Success Then
             'mat.Groupsの()内の数字は１からスタート
             '引数に指定された場所に該当
-            text3 = mat.Groups(regIdx).ToString
+            matchTextValue = mat.Groups(regIdx).ToString
         Else
-            text3 = ""
+            matchTextValue = ""
         End If
         Exit Function
 
