@@ -239,7 +239,6 @@ Public Class Form1
     Private Function regexp(ByVal strPattern As String, ByVal strTarget As String, ByRef matchTextValue As String, ByVal regIdx As String)
         Dim reg As System.Text.RegularExpressions.Regex
         Dim mat As System.Text.RegularExpressions.Match
-        Dim Bracket1(20) As String
 
         On Error GoTo Error_Handler
         reg = New System.Text.RegularExpressions.Regex(strPattern)
